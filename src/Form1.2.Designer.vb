@@ -1,0 +1,57 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage_Single_Product As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage_Product_Transaction As System.Windows.Forms.TabPage
+    Friend WithEvents SP_Label_Label_Qty As System.Windows.Forms.Label
+    Friend WithEvents SP_LabelQuantityTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents SP_PrintButton As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents SP_SelectProductComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents PT_PrintButton As System.Windows.Forms.Button
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents PT_FixedQtyTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents PT_FixedQtyRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents PT_TransQtyNoPurchConvRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents PT_TransQtyRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents PT_IncludeCustInvCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents PT_IncludeGRNCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents PT_IncludeSuppInvCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents PT_IncludeProdRecptsCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents PT_BarcodeMaskTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents PT_UseBarcodeCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents PT_ReferenceTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents PT_DateTimePicker As System.Windows.Forms.DateTimePicker
+    Friend WithEvents PT_UseReferenceCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents PT_UseDateCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents TabPage_Stock_on_hand As System.Windows.Forms.TabPage
+    Friend WithEvents SOH_PrintButton As System.Windows.Forms.Button
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents SOH_OneLabelIncZeroRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents SOH_OneLabelRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents SOH_QtyInStkRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents SOH_BarcodeMaskTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents SOH_UseBarcodeMaskCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents SOH_UseProdCodesCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents SOH_UseBinLocCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents SOH_LastBinLocTextBox As System.Windows.Forms.TextBox
+End Class
