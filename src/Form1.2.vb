@@ -590,28 +590,6 @@ Partial Public Class Form1
         WrCustFld9
         SEP    'this is a separator option for the combobox lists.
     End Enum
-    Structure LabelElement
-        Dim ID As LabelElementType
-        Dim FieldName As LabelFieldNames
-        Dim TextOrPicture As String
-        Dim PositionX As Double
-        Dim PositionY As Double
-        Dim FontName As String
-        Dim FontSize As Integer
-        Dim FontBold As Boolean
-        Dim FontItalic As Boolean
-        Dim FontUnderlined As Boolean
-        Dim CropWithFont As Boolean
-        Dim AutoShrink As Boolean
-        Dim HorizontallyScaleFont As Boolean
-        Dim FixedSize As Boolean
-        Dim Width As Integer
-        Dim Height As Integer
-        Dim LeftBoundry As Double
-        Dim RightBoundry As Double
-        Dim AlignToCenter As Boolean
-        Dim OuterBorder As Boolean
-    End Structure
     ''' <summary>
     ''' This array holds 51 elements, indexed 0 to 50.
     ''' </summary>

@@ -86,11 +86,11 @@ Partial Public Class Form1
                 ' The first digit is printed unshifted before "l". Digit 2 always shifts by 10.
                 ' Digits 3 to 7 shift by their z entry. Digits 8 to 13 shift by 30, e.g. "5" (Asc
                 ' 53) becomes Asc 83.
-                Ob = Strings.Left(BC, 1) & "l" & Chr$(Asc(Mid$(BC, 2, 1)) + 10) & Chr$(Asc(Mid$(BC, 3, 1)) + z(x * 5 + 1)) & Chr$(Asc(Mid$(BC, 4, 1)) + z(x * 5 + 2)) & Chr$(Asc(Mid$(BC, 5, 1)) + z(x * 5 + 3)) & Chr$(Asc(Mid$(BC, 6, 1)) + z(x * 5 + 4)) & Chr$(Asc(Mid$(BC, 7, 1)) + z(x * 5 + 5)) & "c" & Chr$(Asc(Mid$(BC, 8, 1)) + 30) & Chr$(Asc(Mid$(BC, 9, 1)) + 30) & Chr$(Asc(Mid$(BC, 10, 1)) + 30) & Chr$(Asc(Mid$(BC, 11, 1)) + 30) & Chr$(Asc(Mid$(BC, 12, 1)) + 30) & Chr$(Asc(Mid$(BC, 13, 1)) + 30) & "r"
+                Ob = Strings.Left(BC, 1) & "l" & Chr(Asc(Mid$(BC, 2, 1)) + 10) & Chr(Asc(Mid$(BC, 3, 1)) + z(x * 5 + 1)) & Chr(Asc(Mid$(BC, 4, 1)) + z(x * 5 + 2)) & Chr(Asc(Mid$(BC, 5, 1)) + z(x * 5 + 3)) & Chr(Asc(Mid$(BC, 6, 1)) + z(x * 5 + 4)) & Chr(Asc(Mid$(BC, 7, 1)) + z(x * 5 + 5)) & "c" & Chr(Asc(Mid$(BC, 8, 1)) + 30) & Chr(Asc(Mid$(BC, 9, 1)) + 30) & Chr(Asc(Mid$(BC, 10, 1)) + 30) & Chr(Asc(Mid$(BC, 11, 1)) + 30) & Chr(Asc(Mid$(BC, 12, 1)) + 30) & Chr(Asc(Mid$(BC, 13, 1)) + 30) & "r"
             Case 8
-                Ob = "l" & Chr$(Asc(Mid$(BC, 1, 1)) + 10) & Chr$(Asc(Mid$(BC, 2, 1)) + 10) & Chr$(Asc(Mid$(BC, 3, 1)) + 10) & Chr$(Asc(Mid$(BC, 4, 1)) + 10) & "c" & Chr$(Asc(Mid$(BC, 5, 1)) + 30) & Chr$(Asc(Mid$(BC, 6, 1)) + 30) & Chr$(Asc(Mid$(BC, 7, 1)) + 30) & Chr$(Asc(Mid$(BC, 8, 1)) + 30) & "r"
+                Ob = "l" & Chr(Asc(Mid$(BC, 1, 1)) + 10) & Chr(Asc(Mid$(BC, 2, 1)) + 10) & Chr(Asc(Mid$(BC, 3, 1)) + 10) & Chr(Asc(Mid$(BC, 4, 1)) + 10) & "c" & Chr(Asc(Mid$(BC, 5, 1)) + 30) & Chr(Asc(Mid$(BC, 6, 1)) + 30) & Chr(Asc(Mid$(BC, 7, 1)) + 30) & Chr(Asc(Mid$(BC, 8, 1)) + 30) & "r"
             Case 12
-                Ob = "l" & Chr$(Asc(Mid$(BC, 1, 1)) + 10) & Chr$(Asc(Mid$(BC, 2, 1)) + 10) & Chr$(Asc(Mid$(BC, 3, 1)) + 10) & Chr$(Asc(Mid$(BC, 4, 1)) + 10) & Chr$(Asc(Mid$(BC, 5, 1)) + 10) & Chr$(Asc(Mid$(BC, 6, 1)) + 10) & "c" & Chr$(Asc(Mid$(BC, 7, 1)) + 30) & Chr$(Asc(Mid$(BC, 8, 1)) + 30) & Chr$(Asc(Mid$(BC, 9, 1)) + 30) & Chr$(Asc(Mid$(BC, 10, 1)) + 30) & Chr$(Asc(Mid$(BC, 11, 1)) + 30) & Chr$(Asc(Mid$(BC, 12, 1)) + 30) & "r"
+                Ob = "l" & Chr(Asc(Mid$(BC, 1, 1)) + 10) & Chr(Asc(Mid$(BC, 2, 1)) + 10) & Chr(Asc(Mid$(BC, 3, 1)) + 10) & Chr(Asc(Mid$(BC, 4, 1)) + 10) & Chr(Asc(Mid$(BC, 5, 1)) + 10) & Chr(Asc(Mid$(BC, 6, 1)) + 10) & "c" & Chr(Asc(Mid$(BC, 7, 1)) + 30) & Chr(Asc(Mid$(BC, 8, 1)) + 30) & Chr(Asc(Mid$(BC, 9, 1)) + 30) & Chr(Asc(Mid$(BC, 10, 1)) + 30) & Chr(Asc(Mid$(BC, 11, 1)) + 30) & Chr(Asc(Mid$(BC, 12, 1)) + 30) & "r"
             ' Lengths other than 13, 8 or 12 return the text "Invalid", which callers must check
             ' before printing.
             Case Else
