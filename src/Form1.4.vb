@@ -226,6 +226,9 @@ Partial Public Class Form1
         Select Case PrintMode
             Case PrintModeType.NormalPrint
                 PrintDialog1.Document = PrintDocument1
+                ' Under Mono the preview control leaves its own controller on the document, so printing
+                ' is sent through a printer controller again.
+                PrintDocument1.PrintController = New StandardPrintController
                 If OverrideDefaultPrinter Then
                     Me.PrintDialog1.PrinterSettings.PrinterName = Me.OverridePrinter
                     Me.PrintDocument1.PrinterSettings.PrinterName = Me.OverridePrinter
@@ -250,6 +253,8 @@ Partial Public Class Form1
                 ' Assigning the document makes the preview control render it, which raises
                 ' PrintPage with the PrintMode set by the caller.
                 PrintPreviewControl1.Document = PrintDocument1
+                ' Mono's preview control does not repaint by itself when its document is set.
+                PrintPreviewControl1.Invalidate()
         End Select
     End Sub
 

@@ -27,9 +27,9 @@ Partial Public Class Form1
 
         Dim mySQLString As String
         If UseMultiLocation Then
-            mySQLString = "Select " + FieldName + " from admin." + TableName + " where Code = ? and Location = ? and fldno " + IndexValue
+            mySQLString = "Select " + FieldName + " from admin." + TableName + " where Code = ? and Location = ? and fldno = " & IndexValue
         Else
-            mySQLString = "Select " + FieldName + " from admin." + TableName + " where Code = ? and fldno " + IndexValue
+            mySQLString = "Select " + FieldName + " from admin." + TableName + " where Code = ? and fldno = " & IndexValue
         End If
         Dim myOdbcCommand As New OdbcCommand(mySQLString, myOdbcConnection)
         ' ODBC binds "?" by position, not by name, so Code must be added before Location to match

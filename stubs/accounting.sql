@@ -31,27 +31,28 @@ INSERT INTO admin.PRODUCT_MASTER VALUES
     ('PLIERS', 'Combination pliers',  '   ', 0, 15.00, 13.50, 12.00, 0, 0, 0, 'TOOLS', 'B02', 2),
     ('SAW', 'Hand saw 550mm',         '   ', 0, 32.00, 29.00, 27.00, 0, 0, 0, 'TOOLS', 'B03', 1),
     ('OLDFILE', 'Flat file (retired)', '   ', 1,  9.00,  8.00,  7.00, 0, 0, 0, 'TOOLS', 'B04', 5),
-    ('APPLE', 'Red apples 1kg',       'NTH', 0,  4.70,  4.20,  4.00, 0, 0, 0, 'FRUIT', 'N01', 6),
-    ('HAMMER', 'Claw hammer 450g',    'NTH', 0, 25.95, 23.00, 21.00, 0, 0, 0, 'TOOLS', 'N02', 4);
+    ('DRILL', 'Cordless drill 18V',   'NTH', 0, 89.00, 85.00, 80.00, 0, 0, 0, 'TOOLS', 'N01', 6),
+    ('LADDER', 'Step ladder 3 tread', 'NTH', 0, 59.00, 55.00, 52.00, 0, 0, 0, 'TOOLS', 'N02', 4);
 
 CREATE TABLE admin.PRODUCTEXTENSION (Code CHAR(10), Location CHAR(3), Colour CHAR(20), Origin CHAR(20));
 INSERT INTO admin.PRODUCTEXTENSION VALUES
     ('APPLE', '   ', 'Red', 'Tasmania'), ('BANANA', '   ', 'Yellow', 'Queensland'),
     ('CARROT', '   ', 'Orange', 'Victoria'), ('HAMMER', '   ', 'Steel', 'Germany'),
     ('PLIERS', '   ', 'Blue', 'Taiwan'), ('SAW', '   ', 'Steel', 'Sweden'),
-    ('APPLE', 'NTH', 'Green', 'Tasmania'), ('HAMMER', 'NTH', 'Black', 'Germany');
+    ('DRILL', 'NTH', 'Green', 'China'), ('LADDER', 'NTH', 'Silver', 'Australia');
 
 -- No Location column, so the joins in the transaction and stock queries stay unambiguous.
 -- HAMMER's check digit is wrong (should be 7); SAW has no barcode.
 CREATE TABLE admin.ALTERNATE_PRODUCT_CODES (Code CHAR(10), MasterBarcode CHAR(20));
 INSERT INTO admin.ALTERNATE_PRODUCT_CODES VALUES
     ('APPLE', '9300000000019'), ('BANANA', '9300000000026'), ('CARROT', '93000017'),
-    ('HAMMER', '9300000000053'), ('PLIERS', '9400000000061');
+    ('HAMMER', '9300000000053'), ('PLIERS', '9400000000061'), ('DRILL', '9300000000071'),
+    ('LADDER', '9300000000088');
 
-CREATE TABLE admin.PRODUCT_CUSTOMFIELDS (Code CHAR(10), Location CHAR(3), fldno INTEGER, t1 CHAR(20), t2 CHAR(20));
+CREATE TABLE admin.PRODUCT_CUSTOMFIELDS (Code CHAR(10), Location CHAR(3), fldno INTEGER, t1 VARCHAR(20), t2 VARCHAR(20));
 INSERT INTO admin.PRODUCT_CUSTOMFIELDS VALUES
     ('APPLE', '   ', 1, 'SUP-APL', 'x'), ('APPLE', '   ', 2, 'x', 'Keep cool'),
-    ('HAMMER', '   ', 1, 'SUP-HAM', 'x'), ('APPLE', 'NTH', 1, 'SUP-APL-N', 'x');
+    ('HAMMER', '   ', 1, 'SUP-HAM', 'x'), ('DRILL', 'NTH', 1, 'SUP-DRL', 'x');
 
 CREATE TABLE admin.product_transactions (
     code CHAR(10), refer CHAR(10), trandate DATE, trantype INTEGER, qty NUMERIC(12,2),
@@ -63,4 +64,4 @@ INSERT INTO admin.product_transactions VALUES
     ('BANANA', 'SINV7',  '2026-12-01', 15, 10, 4, '   '),
     ('PLIERS', 'REC3',   '2026-12-02', 5,  3, 1, '   '),
     ('APPLE',  'INV55',  '2026-12-02', 1,  2, 1, '   '),
-    ('APPLE',  'GRN200', '2026-12-01', 17, 8, 2, 'NTH');
+    ('DRILL',  'GRN200', '2026-12-01', 17, 8, 2, 'NTH');

@@ -34,7 +34,7 @@ Public Class DatabaseTests
                        Assert.Equal("   -Head office,NTH-North store", Displays(Form.DefaultLocationComboBox))
                        Form.Close()
                        Form = OpenForm1("[General]", "DSN=SampleAccounts", "UseMultiLocation=True", "DefaultLocation=NTH")
-                       Assert.Equal("APPLE-Red apples 1kg,HAMMER-Claw hammer 450g", Displays(Form.SOH_LastProdCodeComboBox))
+                       Assert.Equal("DRILL-Cordless drill 18V,LADDER-Step ladder 3 tread", Displays(Form.SOH_LastProdCodeComboBox))
                        Form.Close()
                    End Sub)
     End Sub

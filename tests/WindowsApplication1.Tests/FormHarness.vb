@@ -1,3 +1,5 @@
+Imports System.Drawing
+Imports System.Drawing.Printing
 Imports System.IO
 Imports System.Reflection
 Imports System.Threading
@@ -76,6 +78,50 @@ Module FormHarness
         Target.PerformClick()
         Application.DoEvents()
     End Sub
+
+    ' The text of the message boxes that announce a label run in debug mode, sorted.
+    Public Function LabelRuns() As String
+        Dim Runs As List(Of String) = Messages.Where(Function(m) m.Contains("Label for:")).Select(Function(m) m.Substring(m.IndexOf("Label for:") + 10)).ToList
+        Runs.Sort()
+        Return String.Join(",", Runs)
+    End Function
+
+    ' Renders the document again into page images, with the print mode the form last set.
+    Public Function RenderedPages(ByVal Form As Form1) As Bitmap()
+        Dim Pages As New PreviewPrintController
+        Form.PrintDocument1.PrintController = Pages
+        Form.PrintDocument1.Print()
+        Return Pages.GetPreviewPageInfo().Select(Function(p) CType(p.Image, Bitmap)).ToArray
+    End Function
+
+    ' True when a page image, drawn at 96 dots per inch, has ink within about half a millimetre of a point.
+    Public Function InkAt(ByVal Page As Bitmap, ByVal Xmm As Double, ByVal Ymm As Double) As Boolean
+        Dim Cx As Integer = CInt(Xmm * 96 / 25.4)
+        Dim Cy As Integer = CInt(Ymm * 96 / 25.4)
+        For x As Integer = Math.Max(0, Cx - 2) To Math.Min(Page.Width - 1, Cx + 2)
+            For y As Integer = Math.Max(0, Cy - 2) To Math.Min(Page.Height - 1, Cy + 2)
+                If Page.GetPixel(x, y).GetBrightness < 0.5 Then Return True
+            Next
+        Next
+        Return False
+    End Function
+
+    ' The values the form last read for the valid elements of the loaded label.
+    Public Function ElementValues(ByVal Form As Form1) As List(Of String)
+        Dim Elements As Array = CType(GetType(Form1).GetField("LabelElements", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Form), Array)
+        Dim Values As New List(Of String)
+        For Each Element As Object In Elements
+            If CBool(Element.GetType.GetField("Valid", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Element)) Then
+                Values.Add(CStr(Element.GetType.GetField("CurrentValue", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Element)))
+            End If
+        Next
+        Return Values
+    End Function
+
+    ' Calls one of the form's own methods that no control exposes.
+    Public Function CallForm(ByVal Form As Form1, ByVal Name As String, ByVal ParamArray Args As Object()) As Object
+        Return GetType(Form1).GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(Form, Args)
+    End Function
 
     Public Function IniText() As String
         Return File.ReadAllText(IniPath)
