@@ -20,6 +20,7 @@ Public Class RegistrationTests
         OnUiThread(Sub()
                        Dim Form As Form1 = OpenForm1("[General]", "DebugMode=1", "LabelName=Continuous Tag")
                        ClickOn(Form.SP_PrintButton)
+                       Assert.Contains(Messages, Function(m) m.StartsWith("Printing Debug Message: Label for:"))
                        Assert.False(Form.IsDisposed)
                        ClickOn(Form.SP_PrintButton)
                        Application.DoEvents()
