@@ -4,7 +4,8 @@
 #    accounting.sql, behind SqlRelay (which turns "SELECT TOP n" into "LIMIT n"), reached through
 #    the ODBC DSN "SampleAccounts" (unixODBC, PostgreSQL Unicode driver); "SampleAccountsOffline"
 #    names a port where nothing listens;
-#  - the printer: CUPS with a cups-pdf queue "PDF" as the default printer (PDFs land in ~/PDF);
+#  - the printer: CUPS with a cups-pdf queue "PDF" as the default printer (PDFs land in ~/PDF;
+#    set up when run as root);
 #  - the Windows folder: $STUB_RUN/windows with an empty Fonts folder (windir);
 #  - Notepad: stubs/bin/notepad.exe on PATH.
 # Usage: stubs/stubs.sh start | stop | run COMMAND... | program
@@ -60,11 +61,13 @@ INI
     local KEY="$HOME/.mono/registry/CurrentUser/software/odbc/odbc.ini/odbc data sources"
     mkdir -p "$KEY"
     echo '<values><value name="SampleAccounts" type="string">PostgreSQL Unicode</value></values>' >"$KEY/values.xml"
-    if ! pgrep -x cupsd >/dev/null; then cupsd; sleep 1; fi
-    if ! lpstat -p PDF >/dev/null 2>&1; then
-        lpadmin -p PDF -E -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_noopt.ppd
+    if [ "$(id -u)" = 0 ]; then
+        if ! pgrep -x cupsd >/dev/null; then cupsd; sleep 1; fi
+        if ! lpstat -p PDF >/dev/null 2>&1; then
+            lpadmin -p PDF -E -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_noopt.ppd 2>/dev/null
+        fi
+        lpadmin -d PDF
     fi
-    lpadmin -d PDF
 }
 
 stop() {
