@@ -69,13 +69,14 @@ Public Class IniFile
         Dim Lines As List(Of String) = ReadLines()
         Dim SectionEnd As Integer
         Dim Index As Integer = FindKey(Lines, Section, Key, SectionEnd)
+        Dim Line As String = Key & "=" & Value
         If Index >= 0 Then
-            Lines(Index) = Key & "=" & Value
+            Lines(Index) = Line
         ElseIf SectionEnd >= 0 Then
-            Lines.Insert(SectionEnd, Key & "=" & Value)
+            Lines.Insert(SectionEnd, Line)
         Else
             Lines.Add("[" & Section & "]")
-            Lines.Add(Key & "=" & Value)
+            Lines.Add(Line)
         End If
         File.WriteAllLines(FilePath, Lines)
     End Sub

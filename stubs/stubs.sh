@@ -61,7 +61,7 @@ INI
     local KEY="$HOME/.mono/registry/CurrentUser/software/odbc/odbc.ini/odbc data sources"
     mkdir -p "$KEY"
     echo '<values><value name="SampleAccounts" type="string">PostgreSQL Unicode</value></values>' >"$KEY/values.xml"
-    if [ "$(id -u)" = 0 ]; then
+    if [ -n "$AS_PG" ]; then
         if ! pgrep -x cupsd >/dev/null; then cupsd; sleep 1; fi
         if ! lpstat -p PDF >/dev/null 2>&1; then
             lpadmin -p PDF -E -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_noopt.ppd 2>/dev/null

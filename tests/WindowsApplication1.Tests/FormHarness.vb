@@ -16,10 +16,13 @@ Module FormHarness
     Public Messages As New List(Of String)
     Public RegistrationCode As String = ""
 
-    ' Runs a test body on its own STA thread, as the program's UI thread.
+    ' Runs a test body on its own STA thread, as the program's UI thread, answering its dialogs.
     Public Sub OnUiThread(ByVal Body As Action)
         Dim Failure As Exception = Nothing
         Dim UiThread As New Thread(Sub()
+                                       Dim Closer As New System.Windows.Forms.Timer With {.Interval = 50}
+                                       AddHandler Closer.Tick, AddressOf AnswerDialogs
+                                       Closer.Start()
                                        Try
                                            Body()
                                        Catch ex As Exception
@@ -45,9 +48,6 @@ Module FormHarness
                 File.Copy(LabelFile, Path.Combine(LabelFolder, Path.GetFileName(LabelFile)), True)
             Next
         End If
-        Dim Closer As New System.Windows.Forms.Timer With {.Interval = 50}
-        AddHandler Closer.Tick, AddressOf AnswerDialogs
-        Closer.Start()
         Dim Form As New Form1
         Form.Show()
         Application.DoEvents()
