@@ -253,8 +253,8 @@ Partial Public Class Form1
                 ' Assigning the document makes the preview control render it, which raises
                 ' PrintPage with the PrintMode set by the caller.
                 PrintPreviewControl1.Document = PrintDocument1
-                ' Mono's preview control does not repaint by itself when its document is set.
-                PrintPreviewControl1.Invalidate()
+                ' Mono's preview control keeps the pages it rendered first; this renders them again.
+                PrintPreviewControl1.InvalidatePreview()
         End Select
     End Sub
 
@@ -363,9 +363,11 @@ Partial Public Class Form1
                                            , (LabelWidth * 300) / 25.4, (LabelHeight * 300) / 25.4)
         Dim X As Decimal
         Dim Y As Decimal
-        ' Document units are 1/300 inch, which is why each millimetre value is multiplied by 300 /
+        ' Drawing units are 1/300 inch, which is why each millimetre value is multiplied by 300 /
         ' 25.4; 50 mm becomes about 590.6 units.
-        e.Graphics.PageUnit = GraphicsUnit.Document
+        ' A transform gives those units, as libgdiplus does not apply Document units to DrawString.
+        e.Graphics.PageUnit = GraphicsUnit.Pixel
+        e.Graphics.Transform = New Drawing2D.Matrix(e.Graphics.DpiX / 300, 0, 0, e.Graphics.DpiY / 300, 0, 0)
         If ShowBorders = True Or PrintMode = PrintModeType.PreviewBlankWithBorders Then
             e.Graphics.DrawRectangle(Pen1, r)
         End If
@@ -440,7 +442,7 @@ Partial Public Class Form1
                             Case "EAN"
                                 ' The barcode fonts are found by family name and must be installed
                                 ' on the machine that prints.
-                                Dim EANFont As New System.Drawing.Font("EAN Readable", Convert.ToSingle(FontSize))
+                                Dim EANFont As New System.Drawing.Font("EAN Readable", Convert.ToSingle(FontSize * 300 / 72), GraphicsUnit.World)
                                 Dim BarcodeText As String = EANBarcode(TextToRender)
                                 ' Point size converts to document units by 300 / 72, with 15%
                                 ' added for line spacing; 12 pt gives 50 units, then 57.5, stored
@@ -451,13 +453,13 @@ Partial Public Class Form1
                             Case "EAN128"
                                 ' The Code 128 font is made at half the element's font size, while
                                 ' the box height below still uses the full size.
-                                Dim EANFont As New System.Drawing.Font("Code128BWin", Convert.ToSingle(FontSize / 2))
+                                Dim EANFont As New System.Drawing.Font("Code128BWin", Convert.ToSingle(FontSize / 2 * 300 / 72), GraphicsUnit.World)
                                 Dim BarcodeText = Code128Barcode(TextToRender)
                                 Dim TopHandicap As Integer = ((FontSize * 300) / 72) * 1.15
                                 Dim rf As New RectangleF(X, Y, r.Right - X - (300 / 25.4), TopHandicap) 'This deals with overlap, not clipping
                                 e.Graphics.DrawString(BarcodeText, EANFont, System.Drawing.Brushes.Black, rf, sf)
                             Case Else
-                                Dim TextFont As New System.Drawing.Font(Font, Convert.ToSingle(FontSize), FontStyleEnum)
+                                Dim TextFont As New System.Drawing.Font(Font, Convert.ToSingle(FontSize * 300 / 72), FontStyleEnum, GraphicsUnit.World)
                                 Dim TopHandicap As Integer
                                 If AllowWrap = "n" Then
                                     TopHandicap = ((FontSize * 300) / 72) * 1.15

@@ -4,8 +4,8 @@
 #    accounting.sql, behind SqlRelay (which turns "SELECT TOP n" into "LIMIT n"), reached through
 #    the ODBC DSN "SampleAccounts" (unixODBC, PostgreSQL Unicode driver); "SampleAccountsOffline"
 #    names a port where nothing listens;
-#  - the printer: CUPS with a cups-pdf queue "PDF" as the default printer (PDFs land in ~/PDF;
-#    set up when run as root);
+#  - the printer: CUPS with a cups-pdf queue "PDF" as the default printer (PDFs land in ~/PDF,
+#    one file per job; set up when run as root);
 #  - the Windows folder: $STUB_RUN/windows with an empty Fonts folder (windir);
 #  - Notepad: stubs/bin/notepad.exe on PATH.
 # Usage: stubs/stubs.sh start | stop | run COMMAND... | program
@@ -67,6 +67,8 @@ INI
             lpadmin -p PDF -E -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_noopt.ppd 2>/dev/null
         fi
         lpadmin -d PDF
+        # cups-pdf names each job's file by its job number, so runs do not overwrite each other.
+        grep -qx 'Label 1' /etc/cups/cups-pdf.conf || echo 'Label 1' >>/etc/cups/cups-pdf.conf
     fi
 }
 

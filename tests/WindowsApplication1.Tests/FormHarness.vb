@@ -94,12 +94,21 @@ Module FormHarness
         Return Pages.GetPreviewPageInfo().Select(Function(p) CType(p.Image, Bitmap)).ToArray
     End Function
 
-    ' True when a page image, drawn at 96 dots per inch, has ink within about half a millimetre of a point.
-    Public Function InkAt(ByVal Page As Bitmap, ByVal Xmm As Double, ByVal Ymm As Double) As Boolean
+    ' What the preview control shows, drawn as it paints itself.
+    Public Function ShownPreview(ByVal Form As Form1) As Bitmap
+        Dim Shown As New Bitmap(Form.PrintPreviewControl1.Width, Form.PrintPreviewControl1.Height)
+        Form.PrintPreviewControl1.DrawToBitmap(Shown, New Rectangle(Point.Empty, Shown.Size))
+        Return Shown
+    End Function
+
+    ' True when a page image, drawn at 96 dots per inch, has ink within ReachMm (about half a
+    ' millimetre unless given) of a point, across and down.
+    Public Function InkAt(ByVal Page As Bitmap, ByVal Xmm As Double, ByVal Ymm As Double, Optional ByVal ReachMm As Double = 0.5) As Boolean
         Dim Cx As Integer = CInt(Xmm * 96 / 25.4)
         Dim Cy As Integer = CInt(Ymm * 96 / 25.4)
-        For x As Integer = Math.Max(0, Cx - 2) To Math.Min(Page.Width - 1, Cx + 2)
-            For y As Integer = Math.Max(0, Cy - 2) To Math.Min(Page.Height - 1, Cy + 2)
+        Dim Reach As Integer = CInt(ReachMm * 96 / 25.4)
+        For x As Integer = Math.Max(0, Cx - Reach) To Math.Min(Page.Width - 1, Cx + Reach)
+            For y As Integer = Math.Max(0, Cy - Reach) To Math.Min(Page.Height - 1, Cy + Reach)
                 If Page.GetPixel(x, y).GetBrightness < 0.5 Then Return True
             Next
         Next

@@ -38,6 +38,8 @@ Public Class LabelTests
                        For Column As Integer = 0 To 2
                            For Row As Integer = 0 To 2
                                Assert.True(InkAt(Page, 7 + Column * 66, 13 + Row * 34 + 17), "cell " & Column & "," & Row)
+                               ' Element text, not only the border: ink within 15 mm of the cell's middle.
+                               Assert.True(InkAt(Page, 7 + Column * 66 + 31.5, 13 + Row * 34 + 17, 15), "text in cell " & Column & "," & Row)
                            Next
                            Assert.False(InkAt(Page, 7 + Column * 66, 13 + 3 * 34 + 17), "row 4 of column " & Column)
                        Next
@@ -47,7 +49,11 @@ Public Class LabelTests
                        ClickOn(Form.SP_SingleLabelButton)
                        Page = RenderedPages(Form)(0)
                        Assert.Equal(New Size(248, 134), Page.Size)
-                       Assert.True(InkAt(Page, 0, 17))
+                       Assert.True(InkAt(Page, 31.5, 17, 15))
+                       ' The control shows the single label just asked for, not the sheet it showed
+                       ' before: below the label lies the control's background, as in its corner.
+                       Dim Shown As Bitmap = ShownPreview(Form)
+                       Assert.Equal(Shown.GetPixel(2, 2), Shown.GetPixel(Shown.Width \ 2, Shown.Height * 3 \ 4))
                        Form.Close()
                    End Sub)
     End Sub
