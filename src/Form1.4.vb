@@ -366,8 +366,15 @@ Partial Public Class Form1
         ' Drawing units are 1/300 inch, which is why each millimetre value is multiplied by 300 /
         ' 25.4; 50 mm becomes about 590.6 units.
         ' A transform gives those units, as libgdiplus does not apply Document units to DrawString.
-        e.Graphics.PageUnit = GraphicsUnit.Pixel
-        e.Graphics.Transform = New Drawing2D.Matrix(e.Graphics.DpiX / 300, 0, 0, e.Graphics.DpiY / 300, 0, 0)
+        ' libgdiplus draws text on the printer's page in points whatever PageUnit says, so the
+        ' printer takes points; on the preview's bitmap text follows pixels.
+        If PrintMode = PrintModeType.NormalPrint Then
+            e.Graphics.PageUnit = GraphicsUnit.Point
+            e.Graphics.Transform = New Drawing2D.Matrix(72 / 300, 0, 0, 72 / 300, 0, 0)
+        Else
+            e.Graphics.PageUnit = GraphicsUnit.Pixel
+            e.Graphics.Transform = New Drawing2D.Matrix(e.Graphics.DpiX / 300, 0, 0, e.Graphics.DpiY / 300, 0, 0)
+        End If
         If ShowBorders = True Or PrintMode = PrintModeType.PreviewBlankWithBorders Then
             e.Graphics.DrawRectangle(Pen1, r)
         End If

@@ -67,9 +67,25 @@ Public Class LabelTests
                        Form.SP_LabelQuantityTextBox.Text = "3"
                        Dim Runs As New List(Of String)
                        AddHandler Form.PrintDocument1.BeginPrint, Sub(o, e) Runs.Add(Form.PrintDocument1.PrinterSettings.PrinterName & " x" & Form.PrintDocument1.PrinterSettings.Copies & " " & Form.PrintDocument1.PrintController.GetType.Name)
+                       Dim PdfFolder As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+                       Dim Before As String() = IO.Directory.GetFiles(IO.Directory.CreateDirectory(PdfFolder).FullName)
                        ClickOn(Form.SP_PrintButton)
                        Assert.Equal({"PDF x3 StandardPrintController"}, Runs)
                        Assert.Equal("|HAMMER|Steel|SUP-HAM|HAMMER", String.Join("|", ElementValues(Form)))
+                       ' cups-pdf writes the job's file a few seconds later; the printed tag holds its text.
+                       Dim Printed As String = ""
+                       Dim Deadline As Date = Now.AddSeconds(60)
+                       Do Until Printed.Contains("Steel") OrElse Now > Deadline
+                           Threading.Thread.Sleep(500)
+                           Printed = ""
+                           For Each Pdf As String In IO.Directory.GetFiles(PdfFolder, "*.pdf").Except(Before)
+                               Using Reader As Process = Process.Start(New ProcessStartInfo("pdftotext", """" & Pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                                   Printed &= Reader.StandardOutput.ReadToEnd
+                                   Reader.WaitForExit()
+                               End Using
+                           Next
+                       Loop
+                       Assert.Contains("Steel", Printed)
                        Form.Close()
                    End Sub)
     End Sub
