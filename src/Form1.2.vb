@@ -315,8 +315,8 @@ Partial Public Class Form1
         SOH_UseOneLabelIncZero = iniFile.GetBoolean("StockOnHandLabels", "SOH_UseOneLabelIncZero", False)
         iniFile.WriteBoolean("StockOnHandLabels", "SOH_UseOneLabelIncZero", SOH_UseOneLabelIncZero)
         '******************************************************************************************************
-        EBS_FlagNumbers1 = iniFile.GetInteger("EANBarcodeSeries", "EBS_FlagNumbers", 20)
-        iniFile.WriteInteger("EANBarcodeSeries", "EBS_FlagNumbers", EBS_FlagNumbers1)
+        EBS_FlagNumbers1 = iniFile.GetString("EANBarcodeSeries", "EBS_FlagNumbers", "20")
+        iniFile.WriteString("EANBarcodeSeries", "EBS_FlagNumbers", EBS_FlagNumbers1)
         EBS_FirstProduct1 = iniFile.GetInteger("EANBarcodeSeries", "EBS_FirstProduct", 0)
         iniFile.WriteInteger("EANBarcodeSeries", "EBS_FirstProduct", EBS_FirstProduct1)
         EBS_ProductRequired1 = iniFile.GetInteger("EANBarcodeSeries", "EBS_ProductRequired", 20)

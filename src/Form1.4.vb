@@ -212,8 +212,11 @@ Partial Public Class Form1
                     H = Convert.ToDouble(LabelHeight * 100) / 25.4
                     PrintDocument1.DefaultPageSettings.PaperSize = New System.Drawing.Printing.PaperSize("Custom Size", W, H)
                 End If
-                ' Any LabelType other than continuous or a4 keeps whatever paper size the document
-                ' already has.
+                ' Any LabelType other than continuous or a4 takes the printer's default paper size,
+                ' not the one label page a single-label preview left.
+                If LabelType.ToLower <> "continuous" And LabelType.ToLower <> "a4" Then
+                    PrintDocument1.DefaultPageSettings.PaperSize = PrintDocument1.PrinterSettings.DefaultPageSettings.PaperSize
+                End If
                 If LabelType.ToLower = "a4" Then
                     ' A4 is 210 x 297 mm, giving 826.77 x 1169.29, rounded to 827 x 1169
                     ' hundredths.
@@ -280,7 +283,7 @@ Partial Public Class Form1
         End Select
 
         ' Declared without a type, so it is an Object; when it holds the text box string, the "-
-        ' 1" in the loop converts it at run time and non-numeric text throws.
+        ' 1" in the loop converts it at run time.
         Dim QtyOfLabels
         ' Only a field value from 1 to LabelsDown is used as the row count; anything else,
         ' including 0, takes the count from SP_RowQuantityTextBox.
@@ -300,6 +303,8 @@ Partial Public Class Form1
             'Iterate through each of the rows of the label table to get the quantity for that
             'row. Can use decode but let us loop for clarity of code...
             QtyOfLabels = Me.SP_RowQuantityTextBox.Text
+            ' Empty or non-numeric text gives a full sheet, as the row quantity box itself does.
+            If Not IsNumeric(QtyOfLabels) Then QtyOfLabels = LabelsDown
         Else
             QtyOfLabels = QuantityOfLabels
         End If
@@ -457,6 +462,7 @@ Partial Public Class Form1
                                 Dim TopHandicap As Integer = ((FontSize * 300) / 72) * 1.15
                                 Dim rf As New RectangleF(X, Y, r.Right - X - (300 / 25.4), TopHandicap) 'This deals with overlap, not clipping
                                 e.Graphics.DrawString(BarcodeText, EANFont, System.Drawing.Brushes.Black, rf, sf)
+                                EANFont.Dispose()
                             Case "EAN128"
                                 ' The Code 128 font is made at half the element's font size, while
                                 ' the box height below still uses the full size.
@@ -465,6 +471,7 @@ Partial Public Class Form1
                                 Dim TopHandicap As Integer = ((FontSize * 300) / 72) * 1.15
                                 Dim rf As New RectangleF(X, Y, r.Right - X - (300 / 25.4), TopHandicap) 'This deals with overlap, not clipping
                                 e.Graphics.DrawString(BarcodeText, EANFont, System.Drawing.Brushes.Black, rf, sf)
+                                EANFont.Dispose()
                             Case Else
                                 Dim TextFont As New System.Drawing.Font(Font, Convert.ToSingle(FontSize * 300 / 72), FontStyleEnum, GraphicsUnit.World)
                                 Dim TopHandicap As Integer
@@ -480,7 +487,9 @@ Partial Public Class Form1
                                 ' inside the label's right edge.
                                 Dim rf As New RectangleF(X, Y, r.Right - X - (300 / 25.4), TopHandicap)
                                 e.Graphics.DrawString(TextToRender, TextFont, System.Drawing.Brushes.Black, rf, sf)
+                                TextFont.Dispose()
                         End Select
+                        sf.Dispose()
                     End If
                 Next
 
@@ -490,6 +499,7 @@ Partial Public Class Form1
                 'Blank with border already handled...
 
         End Select
+        Pen1.Dispose()
     End Sub
 
     Private Function GetData(ByVal ProductCode As String, ByVal Location As String, ByVal UseMultiLocation As Boolean, _
@@ -565,6 +575,8 @@ Partial Public Class Form1
             Next
         Catch ex As Exception
             ExceptionMessage = ex.Message
+            ' A failed query or a missing price column prints no price rather than 0.00.
+            Return ""
         End Try
         If UseTaxRate Then
             ' TaxRate is a percentage; at 10, a price of 20.00 becomes 22.00.

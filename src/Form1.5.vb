@@ -475,12 +475,14 @@ Partial Public Class Form1
 
         '   clearly the copies to the windir\fonts folder are not working.
         Dim FontOne As System.Drawing.Text.PrivateFontCollection = New System.Drawing.Text.PrivateFontCollection()
-        ' Font files are loaded by relative path, so they must be in the current working
-        ' directory.
-        FontOne.AddFontFile("ean-sh.ttf")
+        ' Font files are loaded from the program's folder, where they ship.
+        FontOne.AddFontFile(Application.StartupPath & "\ean-sh.ttf")
         Dim EY As System.Drawing.Font = New System.Drawing.Font(FontOne.Families(0), 12)
-        FontOne.AddFontFile("Code128bWin.ttf")
+        FontOne.AddFontFile(Application.StartupPath & "\Code128bWin.ttf")
         Dim EY128 As System.Drawing.Font = New System.Drawing.Font(FontOne.Families(0), 12)
+        EY.Dispose()
+        EY128.Dispose()
+        FontOne.Dispose()
 
         If IsFontInstalled(FontNameEAN13) And IsFontInstalled(FontNameEAN128) Then
             InstallFontsButton.Enabled = False
@@ -523,8 +525,8 @@ Partial Public Class Form1
     Private Sub InstallFonts()
         ' Process.Start opens the font file with its shell handler and does not wait, so the
         ' recheck runs before the user can install.
-        If IsFontInstalled(FontNameEAN13) = False Then Process.Start(FontNameEAN13)
-        If IsFontInstalled(FontNameEAN128) = False Then Process.Start(FontNameEAN128)
+        If IsFontInstalled(FontNameEAN13) = False Then Process.Start(Application.StartupPath & "\" & FontNameEAN13)
+        If IsFontInstalled(FontNameEAN128) = False Then Process.Start(Application.StartupPath & "\" & FontNameEAN128)
         If (IsFontInstalled(FontNameEAN13) = False Or IsFontInstalled(FontNameEAN128) = False) Then MsgBox("Please Quit and Restart Program After Installing Fonts.")
     End Sub
 

@@ -6,7 +6,7 @@ Partial Public Class Form1
 
     Private Sub EBS_Results_Button_Click(ByVal sender As System.Object, e As EventArgs) Handles EBS_Results_Button.Click
 
-        ' As an Integer, a prefix entered as "050" is written out as "50".
+        ' Kept as text, so a prefix entered as "050" keeps its leading zero.
         EBS_FlagNumbers1 = EBS_Flag_Numbers_Box.Text
         EBS_FirstProduct1 = EBS_Product_Number_text.Text
         Dim EBSline As String
@@ -39,7 +39,7 @@ Partial Public Class Form1
 
         ini.WriteInteger("EANBarcodeSeries", "EBS_FirstProduct", EBS_FirstProduct1)
         ini.WriteInteger("EANBarcodeSeries", "EBS_ProductRequired", EBS_ProductRequired1)
-        ini.WriteInteger("EANBarcodeSeries", "EBS_FlagNumbers", EBS_FlagNumbers1)
+        ini.WriteString("EANBarcodeSeries", "EBS_FlagNumbers", EBS_FlagNumbers1)
 
     End Sub
 

@@ -97,7 +97,7 @@ Partial Public Class Form1
     Dim SOH_UseOneLabelIncZero As Boolean
 
     ' EBS Variables
-    Dim EBS_FlagNumbers1 As Integer
+    Dim EBS_FlagNumbers1 As String
     Dim EBS_FirstProduct1 As Integer
     Dim EBS_ProductRequired1 As Integer
     Dim EBS_FirstProductFirst As String

@@ -36,6 +36,9 @@ Public Class LabelDataTests
                        Assert.EndsWith("14.85", Price())
                        Form.PriceCodeTextBox.Text = "0"
                        Assert.Equal("", Price())
+                       ' A price code with no price column prints no price, not 0.00.
+                       Form.PriceCodeTextBox.Text = "7"
+                       Assert.Equal("", Price())
                        Form.Close()
                    End Sub)
     End Sub

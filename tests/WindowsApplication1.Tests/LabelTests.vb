@@ -26,6 +26,10 @@ Public Class LabelTests
 
     <Fact>
     Public Sub PreviewShowsTheSheetWithTheProductsDataInEveryCell()
+        ' A copy of the sheet with a type other than A4 or continuous.
+        Dim Other As String = IO.Path.Combine(Application.StartupPath, "Labels", "OtherSheet.ini")
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(Other))
+        IO.File.WriteAllText(Other, IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Labels", "ShelfSheet.ini")).Replace("Name=Shelf Sheet", "Name=Other Sheet").Replace("Type=A4", "Type=Sheet"))
         OnUiThread(Sub()
                        Dim Form As Form1 = OpenForm1("[General]", "DSN=SampleAccounts", "LabelName=Shelf Sheet", "PriceCode=1", "CompanyName=Corner Store")
                        Form.SP_SelectProductComboBox.SelectedValue = "PLIERS"
@@ -54,8 +58,13 @@ Public Class LabelTests
                        ' before: below the label lies the control's background, as in its corner.
                        Dim Shown As Bitmap = ShownPreview(Form)
                        Assert.Equal(Shown.GetPixel(2, 2), Shown.GetPixel(Shown.Width \ 2, Shown.Height * 3 \ 4))
+                       ' The other type's sheet is laid out on the printer's paper, not on the
+                       ' single label's page: its third column is there.
+                       Form.SelectLabelComboBox.SelectedItem = "Other Sheet"
+                       Assert.True(InkAt(RenderedPages(Form)(0), 7 + 2 * 66, 13 + 17))
                        Form.Close()
                    End Sub)
+        IO.File.Delete(Other)
     End Sub
 
     <Fact>

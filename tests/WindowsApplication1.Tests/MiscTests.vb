@@ -39,6 +39,8 @@ Public Class MiscTests
                        Try
                            For Each FontFile As String In {"ean-sh.ttf", "Code128bWin.ttf"}
                                File.Copy(FontFile, Path.Combine(Fonts, FontFile), True)
+                               ' The button loads them from the program's folder, where they ship.
+                               File.Copy(FontFile, Path.Combine(Application.StartupPath, FontFile), True)
                            Next
                            ClickOn(Form.InstallFontsButton)
                            Assert.Equal("All Fonts Installed OK", Form.FontStatusLabel.Text)
