@@ -457,11 +457,11 @@ Partial Public Class Form1
 
     End Function
 
-    Private Sub TrackerBar1_MouseDown(sender As Object, e As MouseEventArgs) Handles TrackBar1.MouseDown
+    Private Sub TrackBar1_MouseDown(sender As Object, e As MouseEventArgs) Handles TrackBar1.MouseDown
         ManualZoom = True
     End Sub
 
-    Private Sub TrackerBar1_MouseUp(sender As Object, e As MouseEventArgs) Handles TrackBar1.MouseUp
+    Private Sub TrackBar1_MouseUp(sender As Object, e As MouseEventArgs) Handles TrackBar1.MouseUp
         ManualZoom = False
     End Sub
 

@@ -297,7 +297,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, _
+    Private Sub ACSwebsiteLinkLabel_LinkClicked(ByVal sender As System.Object, _
         ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) _
         Handles ACSwebsiteLinkLabel.LinkClicked
 
