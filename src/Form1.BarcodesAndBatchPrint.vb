@@ -78,7 +78,7 @@ Partial Public Class Form1
         z(11) = 10 : z(12) = 20 : z(13) = 20 : z(14) = 10 : z(15) = 20 : z(16) = 10 : z(17) = 20 : z(18) = 20 : z(19) = 20 : z(20) = 10
         z(21) = 20 : z(22) = 10 : z(23) = 10 : z(24) = 20 : z(25) = 20 : z(26) = 20 : z(27) = 20 : z(28) = 10 : z(29) = 10 : z(30) = 20
         z(31) = 20 : z(32) = 20 : z(33) = 20 : z(34) = 10 : z(35) = 10 : z(36) = 20 : z(37) = 10 : z(38) = 20 : z(39) = 10 : z(40) = 20
-        z(41) = 20 : z(42) = 10 : z(43) = 20 : z(44) = 20 : z(45) = 10 : z(46) = 20 : z(47) = 20 : z(48) = 10 : z(49) = 20 : z(MaxElements) = 10
+        z(41) = 20 : z(42) = 10 : z(43) = 20 : z(44) = 20 : z(45) = 10 : z(46) = 20 : z(47) = 20 : z(48) = 10 : z(49) = 20 : z(50) = 10
         ' A non-digit first character gives Val 0, so the first block of z is used.
         x = Val(Strings.Left(BC, 1))
         Select Case Len(BC)
@@ -118,7 +118,7 @@ Partial Public Class Form1
             ElseIf (T >= 33) And (T <= 126) Then
                 C = T - 32
             ElseIf (T > 126) And (T <> 128) Then
-                C = T - MaxElements
+                C = T - 50
             Else
                 C = 0
                 T = 32
@@ -135,7 +135,7 @@ Partial Public Class Form1
         ElseIf CS <= 94 Then
             CS = CS + 32
         Else
-            CS = CS + MaxElements
+            CS = CS + 50
         End If
         ' The output is wrapped in Chr(154) before and Chr(156) after the data and check
         ' character.

@@ -105,11 +105,10 @@ Partial Public Class Form1
     Private Sub DSNTestButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DSNTestButton.Click
         Cursor.Current = Cursors.WaitCursor
         If DSN_OK() Then
-            ' Image index 2 marks success and index 1 marks failure.
-            ODBCConnectionResultPictureBox.Image = ImageList1.Images.Item(2)
+            ODBCConnectionResultPictureBox.Image = ImageList1.Images.Item(ralnonoImageTick)
             ToolTip1.SetToolTip(Me.ODBCConnectionResultPictureBox, "DSN OK")
         Else
-            ODBCConnectionResultPictureBox.Image = ImageList1.Images.Item(1)
+            ODBCConnectionResultPictureBox.Image = ImageList1.Images.Item(ralnonoImageCross)
             ToolTip1.SetToolTip(Me.ODBCConnectionResultPictureBox, ExceptionMessage)
         End If
         Cursor.Current = Cursors.Default

@@ -593,7 +593,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' This array holds 51 elements, indexed 0 to 50.
     ''' </summary>
-    Dim LabelElements(50) As LabelElement
+    Dim LabelElements(MaxElements) As LabelElement
 
     Dim ScreenLoadingInProgress As Boolean = True
     Dim RestartRequired As Boolean = False
