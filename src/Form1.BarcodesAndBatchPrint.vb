@@ -18,7 +18,7 @@ Partial Public Class Form1
 
         Dim ret As String = ""
         Dim MyString As String = "dsn=" & DSN
-        Dim myOdbcConnection As New OdbcConnection(myString)
+        Dim myOdbcConnection As New OdbcConnection(MyString)
         ' The last character becomes IndexValue and the first character is dropped for FieldName.
         ' For example, "x12" gives FieldName "12" and IndexValue 2.
         Dim IndexValue As Integer = FieldNameNumber.Substring(FieldNameNumber.Length - 1, 1)
@@ -181,7 +181,7 @@ Partial Public Class Form1
 
     Private Sub PT_Print()
         Dim MyString As String = "dsn=" & DSN
-        Dim myOdbcConnection As New OdbcConnection(myString)
+        Dim myOdbcConnection As New OdbcConnection(MyString)
         Dim mySQLString As String = ""
         Dim mySQLString01 As String = ""
         Dim mySQLString02 As String = ""
@@ -278,7 +278,7 @@ Partial Public Class Form1
 
     Private Sub SOH_Print()
         Dim MyString As String = "dsn=" & DSN
-        Dim myOdbcConnection As New OdbcConnection(myString)
+        Dim myOdbcConnection As New OdbcConnection(MyString)
 
         Dim mySQLString As String = ""
         Dim mySQLString01 As String = ""
@@ -500,7 +500,7 @@ Partial Public Class Form1
         ' Only the system Fonts folder under windir is checked, by file name.
         Dim WinDir As String = System.Environment.GetEnvironmentVariable("windir")
         'Does font exist?
-        Return My.Computer.FileSystem.FileExists(WinDir + "\Fonts\" + FontName + "")
+        Return My.Computer.FileSystem.FileExists(WinDir + "\Fonts\" + FontName)
     End Function
 
     Private Sub UpdateFontStatusLabel()

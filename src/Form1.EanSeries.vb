@@ -1,9 +1,6 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    'Required by the Windows Form Designer
-
-
     Private Sub EBS_Results_Button_Click(ByVal sender As System.Object, e As EventArgs) Handles EBS_Results_Button.Click
 
         ' Kept as text, so a prefix entered as "050" keeps its leading zero.
@@ -21,8 +18,8 @@ Partial Public Class Form1
             ' Pads to five digits by prefixing zeros and keeping the rightmost five, e.g. 42 gives
             ' "00042"; above 99999 only the last five digits remain.
             EBS_firstProductRight = EBS_FirstProduct.Substring(EBS_FirstProduct.Length - 5, 5)
-            ISBNresult = EANCheckDigit(EBS_FlagNumbers1.ToString + EBS_firstProductRight)
-            EBSline = EBS_FlagNumbers1.ToString + EBS_firstProductRight + ISBNresult + vbNewLine
+            ISBNresult = EANCheckDigit(EBS_FlagNumbers1 + EBS_firstProductRight)
+            EBSline = EBS_FlagNumbers1 + EBS_firstProductRight + ISBNresult + vbNewLine
             EBSresults = EBSresults + EBSline
             ' After the loop this is the next unused number, which is shown and saved so the next
             ' run continues from it.

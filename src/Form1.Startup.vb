@@ -304,7 +304,7 @@ Partial Public Class Form1
         iniFile.WriteString("StockOnHandLabels", "SOH_FrstProdCode", SOH_FrstProdCode)
         SOH_LastProdCode = iniFile.GetString("StockOnHandLabels", "SOH_LastProdCode", "")
         iniFile.WriteString("StockOnHandLabels", "SOH_LastProdCode", SOH_LastProdCode)
-        SOH_BarcodeMask = iniFile.GetstRING("StockOnHandLabels", "SOH_BarcodeMask", "")
+        SOH_BarcodeMask = iniFile.GetString("StockOnHandLabels", "SOH_BarcodeMask", "")
         iniFile.WriteString("StockOnHandLabels", "SOH_BarcodeMask", SOH_BarcodeMask)
         SOH_UseBarcodeMask = iniFile.GetBoolean("StockOnHandLabels", "SOH_UseBarcodeMask", False)
         iniFile.WriteBoolean("StockOnHandLabels", "SOH_UseBarcodeMask", SOH_UseBarcodeMask)
@@ -422,7 +422,7 @@ Partial Public Class Form1
         SOH_QtyInStkRadioButton.Checked = SOH_UseQtyInStock
         SOH_OneLabelRadioButton.Checked = SOH_UseOneLabel
         SOH_OneLabelIncZeroRadioButton.Checked = SOH_UseOneLabelIncZero
-        EBS_Flag_Numbers_Box.Text = CStr(EBS_FlagNumbers1)
+        EBS_Flag_Numbers_Box.Text = EBS_FlagNumbers1
         EBS_FirstProductFirst = EBS_FirstProduct1.ToString
         ' This left-pads the number to five digits by prefixing zeros and keeping the rightmost
         ' five characters. For example, 42 gives "0000042", which becomes "00042". Above 99999

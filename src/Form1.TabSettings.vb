@@ -1,7 +1,4 @@
 Imports WindowsApplication1.IniFile
-Imports WindowsApplication1.RALNONO_DBMaint_API
-Imports WindowsApplication1.RALNONO_Print_API
-Imports WindowsApplication1.RALNONO_GetData_API
 Imports System.IO
 Imports System.Drawing.Printing
 Imports System.Data.Odbc
