@@ -474,15 +474,15 @@ Partial Public Class Form1
     Private Sub InstallFontsButton_Click(sender As Object, e As EventArgs) Handles InstallFontsButton.Click
 
         '   clearly the copies to the windir\fonts folder are not working.
-        Dim FontOne As System.Drawing.Text.PrivateFontCollection = New System.Drawing.Text.PrivateFontCollection()
+        Dim BarcodeFontCollection As System.Drawing.Text.PrivateFontCollection = New System.Drawing.Text.PrivateFontCollection()
         ' Font files are loaded from the program's folder, where they ship.
-        FontOne.AddFontFile(Application.StartupPath & "\ean-sh.ttf")
-        Dim EY As System.Drawing.Font = New System.Drawing.Font(FontOne.Families(0), 12)
-        FontOne.AddFontFile(Application.StartupPath & "\Code128bWin.ttf")
-        Dim EY128 As System.Drawing.Font = New System.Drawing.Font(FontOne.Families(0), 12)
-        EY.Dispose()
-        EY128.Dispose()
-        FontOne.Dispose()
+        BarcodeFontCollection.AddFontFile(Application.StartupPath & "\ean-sh.ttf")
+        Dim EANFont As System.Drawing.Font = New System.Drawing.Font(BarcodeFontCollection.Families(0), 12)
+        BarcodeFontCollection.AddFontFile(Application.StartupPath & "\Code128bWin.ttf")
+        Dim Code128Font As System.Drawing.Font = New System.Drawing.Font(BarcodeFontCollection.Families(0), 12)
+        EANFont.Dispose()
+        Code128Font.Dispose()
+        BarcodeFontCollection.Dispose()
 
         If IsFontInstalled(FontNameEAN13) And IsFontInstalled(FontNameEAN128) Then
             InstallFontsButton.Enabled = False
