@@ -13,7 +13,8 @@ Public Class DatabaseTests
                        Dim Form As Form1 = OpenForm1("[General]", "DSN=SampleAccounts")
                        ClickOn(Form.DSNTestButton)
                        Assert.Equal("DSN OK", Form.ToolTip1.GetToolTip(Form.ODBCConnectionResultPictureBox))
-                       Assert.NotNull(Form.ODBCConnectionResultPictureBox.Image)
+                       ' The tick is drawn, not left transparent by the image list's mask.
+                       Assert.Equal(255, CInt(CType(Form.ODBCConnectionResultPictureBox.Image, System.Drawing.Bitmap).GetPixel(8, 8).A))
                        Form.Close()
                        Form = OpenForm1("[General]", "DSN=SampleAccountsOffline")
                        ClickOn(Form.DSNTestButton)
