@@ -476,9 +476,9 @@ Partial Public Class Form1
         '   clearly the copies to the windir\fonts folder are not working.
         Dim BarcodeFontCollection As System.Drawing.Text.PrivateFontCollection = New System.Drawing.Text.PrivateFontCollection()
         ' Font files are loaded from the program's folder, where they ship.
-        BarcodeFontCollection.AddFontFile(Application.StartupPath & "\ean-sh.ttf")
+        BarcodeFontCollection.AddFontFile(Application.StartupPath & "\" & FontNameEAN13)
         Dim EANFont As System.Drawing.Font = New System.Drawing.Font(BarcodeFontCollection.Families(0), 12)
-        BarcodeFontCollection.AddFontFile(Application.StartupPath & "\Code128bWin.ttf")
+        BarcodeFontCollection.AddFontFile(Application.StartupPath & "\" & FontNameEAN128)
         Dim Code128Font As System.Drawing.Font = New System.Drawing.Font(BarcodeFontCollection.Families(0), 12)
         EANFont.Dispose()
         Code128Font.Dispose()
